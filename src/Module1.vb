@@ -181,9 +181,8 @@ Module Module1
         Try
             ' If Excel cannot be created here, the exception is caught below and no workbook
             ' opens.
-            Dim Excel_TypeCLSID As New Guid("00024500-0000-0000-C000-000000000046")
             Dim xlsApp As Microsoft.Office.Interop.Excel.Application = _
-                Activator.CreateInstance(Type.GetTypeFromCLSID(Excel_TypeCLSID))
+                CreateObject("Excel.Application")
             xlsApp.Visible = True
             Dim xlsBk As Microsoft.Office.Interop.Excel.Workbook
             xlsBk = OpensExcel(xlsApp)
