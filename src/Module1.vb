@@ -33,10 +33,10 @@ Module Module1
             ' not older buffered lines.
             frmTerminal.RecordTail = frmTerminal.DataHead
             frmTerminal.RichTextBox1.ReadOnly = True
-            ' The carriage return and the read that follows take any pending prompt or echo off
-            ' the port so it does not mix with the program output.
+            ' The carriage return and the discard that follows take any pending prompt or echo
+            ' off the port so it does not mix with the program output.
             frmTerminal.SerialPort1.Write(vbCr)
-            Dim dum As Object = frmTerminal.SerialPort1.ReadExisting()
+            frmTerminal.SerialPort1.DiscardInBuffer()
             Thread.Sleep(100)
 
             frmOutput.Show()

@@ -91,6 +91,11 @@ Public Class frmTerminal
 
                 Try
                     Me.SerialPort1.Open()
+                    ' Mono never raises DataReceived: there a thread calls it while bytes wait.
+                    If Type.GetType("Mono.Runtime") IsNot Nothing Then
+                        Dim reader As New Thread(AddressOf ReadWhileOpen) With {.IsBackground = True}
+                        reader.Start()
+                    End If
                     ' Written inside the same Try as Open, so a failed write is handled like a
                     ' port that did not open.
                     Me.SerialPort1.Write("trace off")
@@ -118,9 +123,9 @@ Public Class frmTerminal
             Timer1.Enabled = True
             WriteSerial(" ")
             Thread.Sleep(200)
-            ' Bytes taken here by ReadExisting do not pass through DataReceived, so they never
-            ' reach DataString.
-            datarowdump = Me.SerialPort1.ReadExisting.Split(vbLf)
+            ' Bytes discarded here do not pass through DataReceived, so they never reach
+            ' DataString.
+            Me.SerialPort1.DiscardInBuffer()
 
             WriteSerial(" ")
             Thread.Sleep(200)
@@ -153,7 +158,7 @@ Public Class frmTerminal
     End Sub
 
     ''' <summary>
-    ''' SerialPort raises this on a worker thread, not the UI thread. It only writes DataString and
+    ''' SerialPort (under Mono, ReadWhileOpen) raises this on a worker thread, not the UI thread. It only writes DataString and
     ''' DataHead, and all display is left to Timer1_Tick.
     ''' </summary>
     Private Sub SerialPort1_DataReceived(ByVal sender As System.Object, ByVal e As System.IO.Ports.SerialDataReceivedEventArgs) Handles SerialPort1.DataReceived
@@ -167,11 +172,11 @@ Public Class frmTerminal
 
         RowCntIn = DataRow.Length
 
-        'Transfer valid text messages to circular buffer
+        'Transfer valid text messages to circular buffer, each vbCr made vbCrLf (a lone vbCr breaks no line in Mono's RichTextBox)
 
         While (RowCntIn > 1)
             SyncLock LockObject
-                DataString(DataHead) = DataRow(split_string_Cnt)       'removeOutBuf sometimes errors when pop up window present
+                DataString(DataHead) = DataRow(split_string_Cnt).Replace(vbCr, vbCrLf)       'removeOutBuf sometimes errors when pop up window present
                 DataHead = DataHead + 1
                 ' Wraps at BUFFERSIZE, so slot 4096 of the 4097-slot array is never written. If
                 ' 4096 rows arrive between two timer ticks, DataHead lands back on DispTail and
@@ -190,7 +195,7 @@ Public Class frmTerminal
         Else
             ' if last row is complete (even though potentially fraction), then add it to the circular buffer
             SyncLock LockObject
-                DataString(DataHead) = DataRow(split_string_Cnt)       'removeOutBuf sometimes errors when pop up window present
+                DataString(DataHead) = DataRow(split_string_Cnt).Replace(vbCr, vbCrLf)       'removeOutBuf sometimes errors when pop up window present
                 DataHead = DataHead + 1
                 If DataHead = BUFFERSIZE Then
                     DataHead = 0
@@ -198,6 +203,22 @@ Public Class frmTerminal
             End SyncLock
         End If
 
+    End Sub
+
+    ''' <summary>
+    ''' Under Mono only: reads for DataReceived while the port is open, and ends quietly when it closes.
+    ''' </summary>
+    Private Sub ReadWhileOpen()
+        Try
+            Do While SerialPort1.IsOpen
+                If SerialPort1.BytesToRead > 0 Then
+                    SerialPort1_DataReceived(SerialPort1, Nothing)
+                Else
+                    Thread.Sleep(10)
+                End If
+            Loop
+        Catch
+        End Try
     End Sub
 
     Public Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick, Me.StyleChanged
@@ -211,8 +232,7 @@ Public Class frmTerminal
         While (DispTail <> DataHeadlocal)  'If data exists in circular buffer scan from tail to head
             If ScanFlg Then
                 If traceflag = False Then
-                    ' The vbLf removed by the split in SerialPort1_DataReceived is not added back.
-                    ' With traceflag False, each row is prefixed with a space instead.
+                    ' With traceflag False, each row is prefixed with a space.
                     My.Forms.frmOutput.rtbPlay.AppendText(" " & DataString(DispTail))
                     My.Forms.frmOutput.rtbOverFlow.AppendText(" " & DataString(DispTail))
                 Else
@@ -402,6 +422,16 @@ Public Class frmTerminal
                     End Try
                 End If
             End If
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Under Mono, Enter in a multiline box inserts a newline instead of clicking the AcceptButton.
+    ''' </summary>
+    Private Sub RichTextBox1_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles RichTextBox1.KeyDown, rtbHidden.KeyDown
+        If e.KeyCode = Keys.Enter Then
+            e.SuppressKeyPress = True
+            Button1.PerformClick()
         End If
     End Sub
 
