@@ -474,7 +474,7 @@ Module Module1
         ' Each pass sleeps 100 ms and calls DoEvents, so clicks, timers and serial events are
         ' handled before wait returns. Any handler, including one that calls back into this
         ' module, can run in the middle of the caller.
-        For i = 1000 To 1 Step -i
+        For i = 1000 To 1 Step -1000
             Thread.Sleep(100)
             Application.DoEvents()
         Next

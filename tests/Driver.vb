@@ -59,6 +59,8 @@ Module Driver
     End Function
 
     Private Sub Answerer_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles Answerer.Tick
+        ' A message wakes a modal loop that waits for one, as the pointer moving does for a user.
+        Application.OpenForms(0)?.BeginInvoke(New Action(Sub() Return))
         If Answers.Count = 0 Then Return
         For Each window As Form In Application.OpenForms.Cast(Of Form).ToList()
             If window.Text = Answers.Peek().Key AndAlso window.Visible Then
@@ -67,7 +69,9 @@ Module Driver
                     Seen = window
                 Else
                     Seen = Nothing
-                    Answers.Dequeue().Value.Invoke(window)
+                    ' Run after this tick: a dialog that the answer opens needs the timer again.
+                    Dim act As Action(Of Form) = Answers.Dequeue().Value
+                    window.BeginInvoke(New Action(Sub() act(window)))
                 End If
                 Return
             End If

@@ -4,8 +4,10 @@
 set -uo pipefail
 cd "$(dirname "$0")/.."
 dotnet build PRIBERO.slnx -v q -nologo || exit 1
+viewer=$(mktemp -d)/viewer
+printf '#!/bin/sh\necho "$@" > "$0.opened"\n' > "$viewer"; chmod +x "$viewer"
 runner="${NUGET_PACKAGES:-$HOME/.nuget/packages}/nunit.consolerunner/3.22.0/tools/nunit3-console.exe"
-MONO_IOMAP=all stubs/device/with-plc.sh mono "$runner" tests/bin/Debug/net48/PRIBERO.Tests.dll \
+MONO_HELP_VIEWER="$viewer" MONO_IOMAP=all stubs/device/with-plc.sh mono "$runner" tests/bin/Debug/net48/PRIBERO.Tests.dll \
     --inprocess --noresult --labels=Before "$@" | tee /tmp/pribero-tests.log
 status=${PIPESTATUS[0]}
 sed -n 's/.*Test Count: [0-9]*, Passed: \([0-9]*\), Failed: \([0-9]*\).*/\1 passed, \2 failed/p' /tmp/pribero-tests.log
