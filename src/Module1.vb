@@ -323,6 +323,9 @@ Module Module1
             trunkate()
             frmEditor.ShowDialog()
             frmTerminal.editedText = frmEditor.RichTextBox1.Text 'put editor's code in variable
+            ' Disposed after ShowDialog returns: Mono's ShowDialog never returns for a dialog disposed
+            ' while it is shown.
+            frmEditor.Dispose()
         Else
             'Sub to close the editor window
             'Inputs the editor code to the PLC, and then copies the lines to the Terminal window.
@@ -369,7 +372,7 @@ Module Module1
             frmTerminal.tsbEditor.Enabled = True
             frmTerminal.tsmSaveToPac.Enabled = True
             'make any error lines RED
-            For i = ptr1 To ptr2
+            For i = ptr1 To ptr2 - 1
                 If frmTerminal.DataString(i).StartsWith("error") Then
                     wait()
                     ' An error is shown with the command that caused it. That is the line just
@@ -471,7 +474,7 @@ Module Module1
     Sub wait()
         'Pause the program while the window keeps processing messages
         Dim i As Short
-        ' Each pass sleeps 100 ms and calls DoEvents, so clicks, timers and serial events are
+        ' The one pass sleeps 100 ms and calls DoEvents, so clicks, timers and serial events are
         ' handled before wait returns. Any handler, including one that calls back into this
         ' module, can run in the middle of the caller.
         For i = 1000 To 1 Step -1000

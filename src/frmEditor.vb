@@ -7,9 +7,9 @@ Public Class frmEditor
             ' Copy the text before Dispose, since the text box is disposed along with this form.
             frmTerminal.editedText = RichTextBox1.Text 'Send the string in the editor to a globally visible string
             flgEdit = False 'Set "Catch-flag" so that unsaved editor code isn't obliterated because from frmEditor_FormClosing for nothing
-            ' The flag must be cleared before this call, because Dispose raises Disposed, which
-            ' takes the load branch only while flgEdit is False.
-            Dispose()
+            ' The flag must be cleared first: the result ends ShowDialog, Editor then disposes the
+            ' form, and Dispose raises Disposed, which takes the load branch only while flgEdit is False.
+            DialogResult = DialogResult.OK
         End If
     End Sub
 
@@ -57,9 +57,8 @@ Public Class frmEditor
     Private Sub frmEditor_FormClosing(sender As System.Object, e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         If flgEdit = True Then 'if we hit this coding via the "X" not the imported edit button, then cancel.
             If MessageBox.Show("Close editor? Changes will not be saved.", "Exit Editor", MessageBoxButtons.OKCancel) = DialogResult.OK Then
-                ' This Dispose reaches frmEditor_Disposed with flgEdit still True, so the
-                ' terminal's buttons are re-enabled there.
-                Me.Dispose()
+                ' The close ends ShowDialog, and Editor's Dispose then reaches frmEditor_Disposed
+                ' with flgEdit still True, so the terminal's buttons are re-enabled there.
             Else
                 ' Cancelling keeps the window open with the edited code still in it.
                 e.Cancel = True

@@ -72,7 +72,6 @@ Public Class Jobs
     End Sub
 
     <Test, Order(7)>
-    <Ignore("Under Mono the editor's ShowDialog does not return after the form disposes itself")>
     Public Sub EditorImportsChangesAndShowsErrorsRed()
         Type("10 print 1 1")
         Dim file As String = Path.Combine(TempFolder(), "edited.txt")
@@ -97,7 +96,6 @@ Public Class Jobs
     End Sub
 
     <Test, Order(8)>
-    <Ignore("Under Mono the editor's ShowDialog does not return after the form disposes itself")>
     Public Sub ExitEditorAsksAndKeepsTheProgram()
         Type("10 print 1 1")
         Answer("Editor", Sub(editor) CType(editor, frmEditor).tsbExit.PerformClick())
