@@ -444,14 +444,17 @@ Module Module1
                 B(i - 2) = ""
             Catch
             End Try
+            ' Each DELETE takes a blanked line out when the editor opens. Mono's SendKeys types a "."
+            ' for DELETE, so there the blank lines stay instead.
+            Dim mono As Boolean = Type.GetType("Mono.Runtime") IsNot Nothing
             Try
                 If B(1) = " list " Then
                     B(1) = ""
-                    SendKeys.Send("{DELETE}")
+                    If Not mono Then SendKeys.Send("{DELETE}")
                 End If
             Catch
             End Try
-            SendKeys.Send("{DELETE}")
+            If Not mono Then SendKeys.Send("{DELETE}")
             frmEditor.RichTextBox1.Lines = B
 
 
