@@ -60,7 +60,8 @@ Module Driver
 
     Private Sub Answerer_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles Answerer.Tick
         ' A message wakes a modal loop that waits for one, as the pointer moving does for a user.
-        Application.OpenForms(0)?.BeginInvoke(New Action(Sub() Return))
+        Dim first As Form = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) f.IsHandleCreated)
+        first?.BeginInvoke(New Action(Sub() Return))
         If Answers.Count = 0 Then Return
         For Each window As Form In Application.OpenForms.Cast(Of Form).ToList()
             If window.Text = Answers.Peek().Key AndAlso window.Visible Then
@@ -94,11 +95,22 @@ Module Driver
         Return True
     End Function
 
-    ''' <summary>Starts the terminal as the program does, unless it is open already.</summary>
+    ''' <summary>The terminal that Start showed last.</summary>
+    Public Started As frmTerminal
+
+    ''' <summary>
+    ''' Starts the terminal as the program does, unless it is open already. A closed terminal
+    ''' ended its process, so the next start begins with a new process's shared state.
+    ''' </summary>
     Public Sub Start()
-        If Terminal.Visible Then Return
+        If Started IsNot Nothing AndAlso Not Started.IsDisposed Then Return
+        Array.Clear(frmTerminal.DataString, 0, frmTerminal.DataString.Length)
+        frmTerminal.DataHead = 0
+        frmTerminal.DispTail = 0
+        frmTerminal.ScanFlg = False
         frmTerminal.comNotOpened = True
-        Terminal.Show()
+        Started = Terminal
+        Started.Show()
         Pump(500)
     End Sub
 

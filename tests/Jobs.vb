@@ -213,30 +213,27 @@ Public Class Jobs
     End Sub
 
     <Test, Order(18)>
-    <Ignore("Hangs under the test driver after the terminal closes; not yet found why")>
     Public Sub ExitAsksWhileRunningAndClosesThePort()
         Type("10 print 1 2")
         Terminal.tsbRun.PerformClick()
-        Dim port = Terminal.SerialPort1
+        Dim window As frmTerminal = Terminal
         Answer("Stop Program", "OK")
-        Terminal.ExitToolStripMenuItem.PerformClick()
-        Assert.That(Terminal.IsDisposed And Not port.IsOpen)
+        window.ExitToolStripMenuItem.PerformClick()
+        Assert.That(window.IsDisposed And Not window.SerialPort1.IsOpen)
     End Sub
 
     <Test, Order(19)>
-    <Ignore("Hangs under the test driver after the terminal closes; not yet found why")>
     Public Sub StartWithARunningProgramOpensTheOutputWindow()
         Type("10 print 3 3")
         Type("run")
-        Terminal.Hide()
-        Terminal.Dispose()
+        Answer("Stop Program", "OK")
+        Terminal.Close()
         Start()
         Assert.That(frmTerminal.ScanFlg)
         Assert.That(WaitFor(Function() Output.Visible AndAlso Output.rtbPlay.Lines.Contains("3 3")))
     End Sub
 
     <Test, Order(20)>
-    <Ignore("Hangs under the test driver after the terminal closes; not yet found why")>
     Public Sub StartWithoutTheDeviceOffersRetryThenCancelCloses()
         Terminal.Close()
         Dim sysfs As String = Environment.GetEnvironmentVariable("USB_SYSFS_ROOT")
@@ -246,6 +243,6 @@ Public Class Jobs
         Start()
         Environment.SetEnvironmentVariable("USB_SYSFS_ROOT", sysfs)
         Assert.That(Unanswered(), [Is].EqualTo(0))
-        Assert.That(Terminal.IsDisposed)
+        Assert.That(Started.IsDisposed)
     End Sub
 End Class
