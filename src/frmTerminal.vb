@@ -594,9 +594,10 @@ Public Class frmTerminal
 
     ''' <summary>
     ''' RichTextBox1 is anchored on all four sides, so minimizing or restoring the form raises this
-    ''' event. The output window is shown again only while scanning.
+    ''' event; under Mono the box keeps its size then, and the form's own Resize raises it. The
+    ''' output window is shown again only while scanning.
     ''' </summary>
-    Private Sub RichTextBox1_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles RichTextBox1.Resize
+    Private Sub RichTextBox1_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles RichTextBox1.Resize, Me.Resize
         If (Me.WindowState = FormWindowState.Minimized) Then
             My.Forms.frmOutput.Visible = False   'If Data collection window is minimized hide display window
         Else

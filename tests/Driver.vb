@@ -117,6 +117,7 @@ Module Driver
     ''' <summary>Types a line at the prompt and presses Enter.</summary>
     Public Sub Type(ByVal line As String)
         Terminal.Activate()
+        WaitFor(Function() Form.ActiveForm Is Terminal)
         Terminal.RichTextBox1.Focus()
         Terminal.RichTextBox1.AppendText(line)
         Terminal.RichTextBox1.Select(Terminal.RichTextBox1.TextLength, 0)

@@ -134,14 +134,14 @@ Public Class Jobs
     End Sub
 
     <Test, Order(12)>
-    <Ignore("The recording viewer was not seen to start under the test run; xchm opens the page by hand")>
     Public Sub ViewHelpOpensTheHelpFileInTheViewer()
         ' tests/run.sh names a viewer that writes the path it is given to its own name plus ".opened".
         Dim opened As String = Environment.GetEnvironmentVariable("MONO_HELP_VIEWER") & ".opened"
         Terminal.ViewHelpToolStripMenuItem.PerformClick()
         Assert.That(WaitFor(Function() IO.File.Exists(opened)))
         Assert.That(IO.File.ReadAllText(opened).Trim(), [Is].EqualTo(Path.Combine(Application.StartupPath, "DI159-plc.chm")))
-        Assert.That(IO.File.Exists(Path.Combine(Application.StartupPath, "DI159-plc.chm")))
+        ' Started as the program, the start-up folder is the one that holds PRIBERO.exe.
+        Assert.That(IO.File.Exists(Path.Combine(Path.GetDirectoryName(GetType(frmTerminal).Assembly.Location), "DI159-plc.chm")))
     End Sub
 
     <Test, Order(13)>
@@ -154,14 +154,14 @@ Public Class Jobs
     End Sub
 
     <Test, Order(14)>
-    <Ignore("Under Mono minimizing raises no Resize of RichTextBox1, so the output window stays")>
     Public Sub MinimizingHidesTheOutputWindowUntilRestored()
         Type("10 print 1 2")
         Terminal.tsbRun.PerformClick()
         Terminal.WindowState = FormWindowState.Minimized
         Pump(300)
         Assert.That(Output.Visible, [Is].False)
-        Terminal.WindowState = FormWindowState.Normal
+        ' Restored as a user restores it: the window manager activates the window.
+        Terminal.Activate()
         Pump(300)
         Assert.That(Output.Visible)
     End Sub
