@@ -470,7 +470,9 @@ Module Module1
         ' and the last is blanked before a new prompt is appended.
         B(i - 2) = "> " & frmTerminal.LineInput
         B(i - 1) = ""
-        frmTerminal.RichTextBox1.Lines = B
+        ' Joined by hand: Mono's Lines setter drops a last empty line, and the prompt below would
+        ' then land on the input's line.
+        frmTerminal.RichTextBox1.Text = String.Join(vbCrLf, B)
         frmTerminal.RichTextBox1.AppendText("> ")
     End Sub
 

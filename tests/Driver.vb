@@ -108,6 +108,8 @@ Module Driver
         frmTerminal.DataHead = 0
         frmTerminal.DispTail = 0
         frmTerminal.ScanFlg = False
+        frmTerminal.excelflag = True
+        frmTerminal.trdExcel = New Thread(AddressOf excelTask)
         frmTerminal.comNotOpened = True
         Started = Terminal
         Started.Show()
