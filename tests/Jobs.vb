@@ -86,7 +86,7 @@ Public Class Jobs
         Answer("Confirm Updates", "OK")
         Terminal.tsbEditor.PerformClick()
         Pump(500)
-        Assert.That(listed, Does.Contain("10 print 1 1"))
+        Assert.That(listed.Trim(), [Is].EqualTo("10 print 1 1"))
         Assert.That(IO.File.ReadAllText(file), Does.Contain("bad line"))
         Dim box As RichTextBox = Terminal.RichTextBox1
         Assert.That(Shown(box), Does.Contain("10 print 2 2" & vbLf & "end"))
