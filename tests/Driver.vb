@@ -140,3 +140,13 @@ Module Driver
         WaitFor(Function() Terminal.RichTextBox1.Text.EndsWith("> "))
     End Sub
 End Module
+
+''' <summary>Each test begins at the terminal's idle prompt, with no program in the PLC.</summary>
+Public MustInherit Class AtTheIdlePrompt
+    <SetUp>
+    Public Sub Idle()
+        Start()
+        StopProgram()
+        Type("new")
+    End Sub
+End Class

@@ -3,13 +3,7 @@ Imports System.IO
 ''' <summary>One test for each job of the program, through its own forms against the PLC stand-in.</summary>
 <TestFixture>
 Public Class Jobs
-
-    <SetUp>
-    Public Sub Idle()
-        Start()
-        StopProgram()
-        Type("new")
-    End Sub
+    Inherits AtTheIdlePrompt
 
     <Test, Order(1)>
     Public Sub StartFindsThePlcAndItsPrompt()

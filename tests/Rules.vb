@@ -3,13 +3,7 @@ Imports System.IO
 ''' <summary>The rules that the jobs rest on, through the program's own forms against the PLC stand-in.</summary>
 <TestFixture>
 Public Class Rules
-
-    <SetUp>
-    Public Sub Idle()
-        Start()
-        StopProgram()
-        Type("new")
-    End Sub
+    Inherits AtTheIdlePrompt
 
     ''' <summary>Loads a program through File > Load Text File, as job 5 does.</summary>
     Private Sub Load(ByVal program As String)
