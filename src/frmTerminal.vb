@@ -427,11 +427,13 @@ Public Class frmTerminal
 
     ''' <summary>
     ''' Under Mono, Enter in a multiline box inserts a newline instead of clicking the AcceptButton.
+    ''' The click waits until the key is done with, or the newline the key still types lands
+    ''' during the click's wait.
     ''' </summary>
     Private Sub RichTextBox1_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles RichTextBox1.KeyDown, rtbHidden.KeyDown
         If e.KeyCode = Keys.Enter Then
             e.SuppressKeyPress = True
-            Button1.PerformClick()
+            BeginInvoke(New MethodInvoker(AddressOf Button1.PerformClick))
         End If
     End Sub
 
