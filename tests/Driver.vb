@@ -132,6 +132,26 @@ Module Driver
         Return String.Join(vbLf, box.Lines)
     End Function
 
+    ''' <summary>Loads a program into the PLC through the toolbar's Load, confirming the warning.</summary>
+    Public Sub LoadTextFile(ByVal program As String)
+        Dim file As String = Path.Combine(TempFolder(), "program.txt")
+        IO.File.WriteAllText(file, program)
+        Answer("PRIBERO PLC Terminal", "OK")
+        Answer("Open", "Open", file)
+        Terminal.tsbLoad.PerformClick()
+        Pump(500)
+    End Sub
+
+    ''' <summary>Clicks the output window's View In Excel and returns what the Excel stand-in printed.</summary>
+    Public Function ViewInExcel() As String
+        Dim excel As New StringWriter
+        Dim standardOutput As TextWriter = Console.Out
+        Console.SetOut(excel)
+        Output.tsbOpenExcel.PerformClick()
+        Console.SetOut(standardOutput)
+        Return excel.ToString()
+    End Function
+
     ''' <summary>Stops a running program through the toolbar, confirming.</summary>
     Public Sub StopProgram()
         If Not frmTerminal.ScanFlg Then Return

@@ -47,12 +47,7 @@ Public Class Jobs
     <Test, Order(5)>
     Public Sub LoadTextFileReplacesTheProgram()
         Type("99 print old")
-        Dim file As String = Path.Combine(TempFolder(), "program.txt")
-        IO.File.WriteAllText(file, "10 print 7 8" & vbLf & "20 print 9 9" & vbLf)
-        Answer("PRIBERO PLC Terminal", "OK")
-        Answer("Open", "Open", file)
-        Terminal.tsbLoad.PerformClick()
-        Pump(500)
+        LoadTextFile("10 print 7 8" & vbLf & "20 print 9 9" & vbLf)
         Assert.That(Shown(Terminal.RichTextBox1), Does.Contain("list" & vbLf & "10 print 7 8" & vbLf & "20 print 9 9" & vbLf & "end"))
     End Sub
 
@@ -183,12 +178,8 @@ Public Class Jobs
         AnswerSave(file)
         Output.tsbExcelRecord.PerformClick()
         Pump(1000)
-        Dim excel As New StringWriter
-        Dim standardOutput As TextWriter = Console.Out
-        Console.SetOut(excel)
-        Output.tsbOpenExcel.PerformClick()
-        Console.SetOut(standardOutput)
-        Assert.That(excel.ToString(), Does.StartWith("Excel stand-in opened " & file))
+        Dim excel As String = ViewInExcel()
+        Assert.That(excel, Does.StartWith("Excel stand-in opened " & file))
         Answer("Stop Recoarding", "Yes")
         Output.tsbExcelRecord.PerformClick()
         Dim rows() As String = IO.File.ReadAllLines(file)

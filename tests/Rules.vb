@@ -5,16 +5,6 @@ Imports System.IO
 Public Class Rules
     Inherits AtTheIdlePrompt
 
-    ''' <summary>Loads a program through File > Load Text File, as job 5 does.</summary>
-    Private Sub Load(ByVal program As String)
-        Dim file As String = Path.Combine(TempFolder(), "program.txt")
-        IO.File.WriteAllText(file, program)
-        Answer("PRIBERO PLC Terminal", "OK")
-        Answer("Open", "Open", file)
-        Terminal.tsbLoad.PerformClick()
-        Pump(500)
-    End Sub
-
     <Test>
     Public Sub RowsWrapAroundTheRingForTheOutputWindowAndTheRecording()
         Type("10 print 1 2")
@@ -65,18 +55,14 @@ Public Class Rules
         Assert.That(frmTerminal.StartExcelFlg And Output.tsbExcelRecord.Text = "Record to .cvs")
         IO.File.AppendAllText(file, """1,2" & vbCrLf & "3,4" & vbCrLf)
         Answer("PRIBERO", "OK")
-        Dim excel As New StringWriter
-        Dim standardOutput As TextWriter = Console.Out
-        Console.SetOut(excel)
-        Output.tsbOpenExcel.PerformClick()
-        Console.SetOut(standardOutput)
+        Dim excel As String = ViewInExcel()
         Assert.That(Unanswered(), [Is].EqualTo(0))
-        Assert.That(excel.ToString(), Does.StartWith("Excel stand-in opened " & file))
+        Assert.That(excel, Does.StartWith("Excel stand-in opened " & file))
     End Sub
 
     <Test>
     Public Sub TheOutputWindowIsTrimmedToTheRowsSinceItsLastTrim()
-        Load(String.Join(vbLf, Enumerable.Range(1, 50).Select(Function(n) n & " print " & n)) & vbLf)
+        LoadTextFile(String.Join(vbLf, Enumerable.Range(1, 50).Select(Function(n) n & " print " & n)) & vbLf)
         Terminal.tsbRun.PerformClick()
         Dim seen As New List(Of Integer)
         WaitFor(Function()
