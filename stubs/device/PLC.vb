@@ -123,17 +123,19 @@ Module PLC
     ''' </summary>
     Private Sub RunPass()
         Dim rows As New List(Of String)(Program.Values)
-        Do While NextLine < rows.Count
+        Do
+            ' Checked once more after the last line, so that an empty program stops too.
             Dim b As Integer
             Do While Input.TryTake(b)
                 If b = 3 OrElse b < 0 Then
                     Running = False
-                    Dim stopped As String = If(rows.Count = 0, "0", rows(NextLine).Split(" "c)(0))
+                    Dim stopped As String = If(rows.Count = 0, "0", rows(NextLine Mod rows.Count).Split(" "c)(0))
                     Send("stopped at line " & stopped & vbCrLf & "> ")
                     If b < 0 Then Input.Add(b)
                     Return
                 End If
             Loop
+            If NextLine >= rows.Count Then Exit Do
             Dim statement() As String = rows(NextLine).Split(New Char() {" "c}, 2)
             If statement.Length = 2 AndAlso statement(1).StartsWith("print", StringComparison.OrdinalIgnoreCase) Then
                 Send(PrintItems(statement(1).Substring(5)) & vbCrLf)
