@@ -35,7 +35,6 @@ Public Class frmTerminal
     Public Shared flgdeact As Boolean = False               'Smash deactivation
     Public Shared flgClosing As Boolean = True              'Flag indicating program is closing
     Public Shared flgEditor As Boolean = True               'Flag indicating editor is open
-    Private datarowdump() As String
 
     Public FILE_NAME As String
     Public Shared flStream As FileStream
