@@ -10,6 +10,8 @@ Imports System.Threading
 Module PLC
     Private ReadOnly Output As Stream = Console.OpenStandardOutput()
     Private ReadOnly Input As New BlockingCollection(Of Integer)
+    ' Set by the reader on each byte, so that the pause between passes ends when input arrives.
+    Private ReadOnly Arrived As New AutoResetEvent(False)
     Private ReadOnly Program As New SortedDictionary(Of Integer, String)
     Private ReadOnly Saved As New Dictionary(Of String, SortedDictionary(Of Integer, String))
     Private Running As Boolean
@@ -65,6 +67,7 @@ Module PLC
         Do
             Dim b As Integer = stdin.ReadByte()
             Input.Add(b)
+            Arrived.Set()
             If b < 0 Then Exit Do
         Loop
     End Sub
@@ -118,8 +121,9 @@ Module PLC
     End Sub
 
     ''' <summary>
-    ''' One pass through the program from NextLine, then a pause of a tenth of a second. Ctrl-C
-    ''' stops it before the next line; other input is dropped.
+    ''' One pass through the program from NextLine, then a pause of a tenth of a second that input
+    ''' ends at once, as a device answers a break at once. Ctrl-C stops the run before the next
+    ''' line; other input is dropped.
     ''' </summary>
     Private Sub RunPass()
         Dim rows As New List(Of String)(Program.Values)
@@ -143,7 +147,7 @@ Module PLC
             NextLine += 1
         Loop
         NextLine = 0
-        Thread.Sleep(100)
+        Arrived.WaitOne(100)
     End Sub
 
     ''' <summary>The items of a print statement, separated by single spaces, quotes dropped.</summary>
