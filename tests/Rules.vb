@@ -62,16 +62,19 @@ Public Class Rules
 
     <Test>
     Public Sub TheOutputWindowIsTrimmedToTheRowsSinceItsLastTrim()
-        LoadTextFile(String.Join(vbLf, Enumerable.Range(1, 50).Select(Function(n) n & " print " & n)) & vbLf)
+        ' A hundred rows a second, which Mono's text boxes keep up with here; a faster stream than
+        ' they take keeps run's DoEvents busy, and the click never returns.
+        LoadTextFile(String.Join(vbLf, Enumerable.Range(1, 10).Select(Function(n) n & " print " & n)) & vbLf)
         Terminal.tsbRun.PerformClick()
         Dim seen As New List(Of Integer)
+        Dim trims As New List(Of Integer)
+        ' Each trim drops the window to the rows since the overflow box was last cleared, about 500.
         WaitFor(Function()
                     seen.Add(Output.rtbPlay.Lines.Length)
-                    Return False
-                End Function, 5000)
-        ' Each trim drops the window to the rows since the overflow box was last cleared, about 500.
-        Dim trims = Enumerable.Range(1, seen.Count - 1).Where(Function(n) seen(n - 1) - seen(n) > 300).Select(Function(n) seen(n)).ToList()
-        Assert.That(trims, [Is].Not.Empty.And.All.InRange(400, 700), String.Join(" ", seen.Distinct()))
+                    If seen.Count > 1 AndAlso seen(seen.Count - 2) - seen.Last() > 300 Then trims.Add(seen.Last())
+                    Return trims.Count = 2
+                End Function, 40000)
+        Assert.That(trims, Has.Count.EqualTo(2).And.All.InRange(400, 700), String.Join(" ", seen.Distinct()))
         Assert.That(seen.Max(), [Is].LessThanOrEqualTo(1100))
     End Sub
 
