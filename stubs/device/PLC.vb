@@ -10,8 +10,6 @@ Imports System.Threading
 Module PLC
     Private ReadOnly Output As Stream = Console.OpenStandardOutput()
     Private ReadOnly Input As New BlockingCollection(Of Integer)
-    ' Set by the reader on each byte, so that the pause between passes ends when input arrives.
-    Private ReadOnly Arrived As New AutoResetEvent(False)
     Private ReadOnly Program As New SortedDictionary(Of Integer, String)
     Private ReadOnly Saved As New Dictionary(Of String, SortedDictionary(Of Integer, String))
     Private Running As Boolean
@@ -67,7 +65,6 @@ Module PLC
         Do
             Dim b As Integer = stdin.ReadByte()
             Input.Add(b)
-            Arrived.Set()
             If b < 0 Then Exit Do
         Loop
     End Sub
@@ -121,16 +118,17 @@ Module PLC
     End Sub
 
     ''' <summary>
-    ''' One pass through the program from NextLine, then a pause of a tenth of a second that input
-    ''' ends at once, as a device answers a break at once. Ctrl-C stops the run before the next
-    ''' line; other input is dropped.
+    ''' One pass through the program from NextLine, then a pause of a tenth of a second. Ctrl-C
+    ''' stops the run before the next line, or at once during the pause, as a device answers a
+    ''' break at once; other input is dropped.
     ''' </summary>
     Private Sub RunPass()
         Dim rows As New List(Of String)(Program.Values)
         Do
-            ' Checked once more after the last line, so that an empty program stops too.
+            ' Checked once more after the last line, waiting out the pause, so that an empty program
+            ' stops too.
             Dim b As Integer
-            Do While Input.TryTake(b)
+            Do While Input.TryTake(b, If(NextLine >= rows.Count, 100, 0))
                 If b = 3 OrElse b < 0 Then
                     Running = False
                     Dim stopped As String = If(rows.Count = 0, "0", rows(NextLine Mod rows.Count).Split(" "c)(0))
@@ -147,7 +145,6 @@ Module PLC
             NextLine += 1
         Loop
         NextLine = 0
-        Arrived.WaitOne(100)
     End Sub
 
     ''' <summary>The items of a print statement, separated by single spaces, quotes dropped.</summary>
