@@ -217,7 +217,6 @@ Module Module1
             frmTerminal.SaveFileDialog1.Filter = ("CSV Files|*.csv")
             If frmTerminal.SaveFileDialog1.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
                 frmTerminal.FILE_NAME = frmTerminal.SaveFileDialog1.FileName
-                frmTerminal.StartExcelFlg = False
                 Try 'Open the .cvs file 
                     ' FileShare.ReadWrite lets the CSV parser and Excel open the file while this
                     ' stream still writes to it.
@@ -229,6 +228,9 @@ Module Module1
                     frmTerminal.flStream.Write(frmTerminal.encText.GetBytes(RecordingLine), 0, RecordingLine.Length)
                     frmTerminal.flStream.Flush()
                     Thread.Sleep(100)
+                    ' Rows are recorded from here on, after the start time; none from before.
+                    frmTerminal.RecordTail = frmTerminal.DataHead
+                    frmTerminal.StartExcelFlg = False
                     frmOutput.tsbExcelRecord.Image = frmTerminal.tsbRed.Image
                     frmOutput.tsbExcelRecord.Text = "Stop Recording"
                     'start the excel thread only once
@@ -268,7 +270,7 @@ Module Module1
                 ' StartExcelFlg False means recording is on. While it is True nothing is written
                 ' and the tail stays put.
                 Do While Not frmTerminal.StartExcelFlg
-                    While frmTerminal.RecordTail <> frmTerminal.DataHead
+                    While frmTerminal.RecordTail <> frmTerminal.DataHead And Not frmTerminal.StartExcelFlg
                         OK = True
                         Try
                             ' The byte count comes from the string's length. Replace swaps one
@@ -297,6 +299,7 @@ Module Module1
             Catch ex As ThreadAbortException
                 OK = False
             End Try
+            Thread.Sleep(10)
         Loop
     End Sub
     Sub Editor()

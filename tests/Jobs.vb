@@ -186,6 +186,20 @@ Public Class Jobs
         Assert.That(Date.TryParse(rows(1), Nothing) And Date.TryParse(rows.Last(), Nothing), String.Join("|", rows))
         Assert.That(rows.Count(Function(r) r = "1,2"), [Is].GreaterThan(3))
         Assert.That(Output.tsbExcelRecord.Text, [Is].EqualTo("Record to .cvs"))
+        ' Stopped while rows still arrive, the recorder waits without spinning.
+        Dim busy As TimeSpan = Process.GetCurrentProcess().TotalProcessorTime
+        Pump(1000)
+        Assert.That((Process.GetCurrentProcess().TotalProcessorTime - busy).TotalMilliseconds, [Is].LessThan(500))
+        ' Recorded again in the same run, the new file begins with its start time (a time has a ":").
+        Dim again As String = Path.Combine(TempFolder(), "again.csv")
+        AnswerSave(again)
+        Output.tsbExcelRecord.PerformClick()
+        Pump(500)
+        Answer("Stop Recoarding", "Yes")
+        Output.tsbExcelRecord.PerformClick()
+        rows = IO.File.ReadAllLines(again)
+        Assert.That(rows.First(Function(r) r <> ""), Does.Contain(":"), String.Join("|", rows))
+        Assert.That(rows.Count(Function(r) r = "1,2"), [Is].GreaterThan(3))
     End Sub
 
     <Test, Order(17)>
