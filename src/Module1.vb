@@ -114,6 +114,11 @@ Module Module1
                     frmTerminal.RichTextBox1.AppendText(vbCrLf & "> " & "list")
                     SendKeys.Send("{ENTER}")
                 Catch
+                    ' The Enter sent above is handled first, or it closes the message below.
+                    wait()
+                    frmTerminal.RichTextBox1.Visible = True
+                    frmTerminal.rtbHidden.Visible = False
+                    MessageBox.Show("Load aborted.", "Load Failed", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                 End Try
                 'Restore the Terminal Form to original form
 
@@ -129,7 +134,7 @@ Module Module1
                 frmTerminal.tsbSave.Enabled = True
                 frmTerminal.RichTextBox1.BackColor = SystemColors.Window
                 ' Unlike the other controls, save-to-device stays disabled after a load, even when
-                ' the load failed and the Catch swallowed the error.
+                ' the load failed.
                 frmTerminal.tsmSaveToPac.Enabled = False
             End If
         End If
