@@ -340,7 +340,7 @@ Module Module1
             Dim ptr1 As Short, i As Short, ptr2 As Short
             ' Head positions taken before and after sending the code bound the replies scanned for
             ' errors below. If the head wrapped, 4096 is added so the end stays above the start:
-            ' 4090 and 5 become 4090 to 4101.
+            ' 4090 and 5 become 4090 to 4101, and Mod 4096 brings each slot back into the ring.
             ptr1 = CType(frmTerminal.DataHead, Short)
             frmTerminal.flgEditor = True    'Turn on the Editor(TRUE) State
             frmTerminal.AcceptButton = frmTerminal.Button1
@@ -381,21 +381,21 @@ Module Module1
             frmTerminal.tsmSaveToPac.Enabled = True
             'make any error lines RED
             For i = ptr1 To ptr2 - 1
-                If frmTerminal.DataString(i).StartsWith("error") Then
+                If frmTerminal.DataString(i Mod 4096).StartsWith("error") Then
                     wait()
                     ' An error is shown with the command that caused it. That is the line just
                     ' before when it starts with ">", otherwise the two lines before.
-                    If frmTerminal.DataString(i - 1).StartsWith(">") Then
+                    If frmTerminal.DataString((i + 4095) Mod 4096).StartsWith(">") Then
                         frmTerminal.RichTextBox1.SelectionColor = Color.Red
                         frmTerminal.RichTextBox1.Focus()
-                        frmTerminal.RichTextBox1.AppendText(frmTerminal.DataString(i - 1) & frmTerminal.DataString(i))
+                        frmTerminal.RichTextBox1.AppendText(frmTerminal.DataString((i + 4095) Mod 4096) & frmTerminal.DataString(i Mod 4096))
                         frmTerminal.RichTextBox1.SelectionColor = SystemColors.WindowText
                         frmTerminal.RichTextBox1.AppendText(vbLf & "> ")
                     Else
                         frmTerminal.RichTextBox1.SelectionColor = Color.Red
                         frmTerminal.RichTextBox1.Focus()
-                        frmTerminal.RichTextBox1.AppendText(frmTerminal.DataString(i - 2) & _
-                        frmTerminal.DataString(i - 1) & frmTerminal.DataString(i))
+                        frmTerminal.RichTextBox1.AppendText(frmTerminal.DataString((i + 4094) Mod 4096) & _
+                        frmTerminal.DataString((i + 4095) Mod 4096) & frmTerminal.DataString(i Mod 4096))
                         frmTerminal.RichTextBox1.SelectionColor = SystemColors.WindowText
                         frmTerminal.RichTextBox1.AppendText(vbLf & "> ")
 

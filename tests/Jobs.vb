@@ -82,7 +82,12 @@ Public Class Jobs
                              CType(editor, frmEditor).tsbSaveEdit.PerformClick()
                          End Sub)
         AnswerSave(file)
-        Answer("Editor", Sub(editor) CType(editor, frmEditor).tsbImportEdit.PerformClick())
+        Answer("Editor", Sub(editor)
+                             ' The import's replies run past the end of the ring.
+                             frmTerminal.DataHead = frmTerminal.BUFFERSIZE - 1
+                             frmTerminal.DispTail = frmTerminal.DataHead
+                             CType(editor, frmEditor).tsbImportEdit.PerformClick()
+                         End Sub)
         Answer("Confirm Updates", "OK")
         Terminal.tsbEditor.PerformClick()
         Pump(500)
