@@ -184,8 +184,8 @@ Module Module1
         End Using
         wait()
         Try
-            ' If Excel cannot be created here, the exception is caught below and no workbook
-            ' opens.
+            ' If Excel cannot be created here or cannot open the file, the exception is caught
+            ' below and "Excel not found." is shown.
             Dim xlsApp As Microsoft.Office.Interop.Excel.Application = _
                 CreateObject("Excel.Application")
             xlsApp.Visible = True
@@ -197,6 +197,7 @@ Module Module1
             Dim xlsRng As Microsoft.Office.Interop.Excel.Range = xlsSheet.Range("A1")
 
         Catch
+            OB = False
         End Try
         If OB Then
         Else
