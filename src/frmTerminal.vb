@@ -343,8 +343,8 @@ Public Class frmTerminal
                 End Try
 
                 'If the user actually types in the command run in the PLC terminal then pass command to run subroutine
-                If LineInput.IndexOf(" run") <> -1 Then run(1)
-                If LineInput.IndexOf(" cont") <> -1 Then run(2)
+                If LineInput.Trim() = "run" Then run(1)
+                If LineInput.Trim() = "cont" Then run(2)
 
                 ' A bare prompt with nothing typed is answered locally with a new prompt, and
                 ' nothing is written to the port.
@@ -394,10 +394,8 @@ Public Class frmTerminal
 
                 End Try
 
-                ' Without the leading space, these match inside longer words, so a program line
-                ' containing "control" calls run(2).
-                If LineInput.IndexOf("run") <> -1 Then run(1)
-                If LineInput.IndexOf("cont") <> -1 Then run(2)
+                If LineInput.Trim() = "run" Then run(1)
+                If LineInput.Trim() = "cont" Then run(2)
 
                 If LineInput = " " Then
                     RichTextBox1.AppendText(vbCrLf & "> ")

@@ -21,6 +21,9 @@ Public Class Jobs
         Type("bogus")
         Assert.That(Shown(Terminal.RichTextBox1), Does.Contain("10 print 1 2" & vbLf & "20 print 3 4" & vbLf & "end"))
         Assert.That(Shown(Terminal.RichTextBox1), Does.Contain(vbLf & "error"))
+        ' A program line with a command inside a word is sent, and continues no program.
+        Type("30 rem control")
+        Assert.That(frmTerminal.ScanFlg, [Is].False)
     End Sub
 
     <Test, Order(3)>
