@@ -99,6 +99,7 @@ Public Class frmTerminal
                     ' port that did not open.
                     Me.SerialPort1.Write("trace off")
                 Catch ex As Exception
+                    Me.SerialPort1.Close()
                     result2 = MessageBox.Show("COM port unavalible. Please unplug USB cable from PRIBERO PLC, and then plug USB cable back into PLC to reset COM port.", "COM port unresponsive", MessageBoxButtons.RetryCancel, MessageBoxIcon.Exclamation, MessageBoxDefaultButton.Button1)
                     mresult2 = 0
                     If (result2 = System.Windows.Forms.DialogResult.Retry) Then
