@@ -21,7 +21,7 @@ Public Class Dialog2
         saveToText()
         If frmTerminal.OpenFileDialog1.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
             ' An exception from reading the file or writing the port stops the sequence at that
-            ' step and is not reported.
+            ' step and is reported.
             Try
                 frmTerminal.fileReaderTxt = My.Computer.FileSystem.ReadAllText(frmTerminal.OpenFileDialog1.FileName)
                 ' "new" goes first so the controller's current program is replaced; the leading
@@ -31,15 +31,15 @@ Public Class Dialog2
                 frmTerminal.SerialPort1.Write(vbCr & frmTerminal.fileReaderTxt & vbCr)
                 wait()
                 wait()
-                SendKeys.Send("{ENTER}")
+                frmTerminal.Button1.PerformClick()
                 wait()
                 ' Replaces the terminal text with this dialog's caption before echoing the list
                 ' command.
                 frmTerminal.RichTextBox1.Text = Me.Text
                 frmTerminal.RichTextBox1.AppendText(vbNewLine & "> " & "list")
-                SendKeys.Send("{ENTER}")
+                frmTerminal.Button1.PerformClick()
             Catch
-
+                MessageBox.Show("Load aborted.", "Load Failed", MessageBoxButtons.OK, MessageBoxIcon.Warning)
             End Try
         End If
 
@@ -57,13 +57,13 @@ Public Class Dialog2
                 frmTerminal.SerialPort1.Write(vbCr & frmTerminal.fileReaderTxt & vbCr)
                 wait()
                 wait()
-                SendKeys.Send("{ENTER}")
+                frmTerminal.Button1.PerformClick()
                 wait()
                 frmTerminal.RichTextBox1.Text = Me.Text
                 frmTerminal.RichTextBox1.AppendText(vbNewLine & "> " & "list")
-                SendKeys.Send("{ENTER}")
+                frmTerminal.Button1.PerformClick()
             Catch
-
+                MessageBox.Show("Load aborted.", "Load Failed", MessageBoxButtons.OK, MessageBoxIcon.Warning)
             End Try
         End If
     End Sub
