@@ -132,12 +132,16 @@ Module Driver
         Return String.Join(vbLf, box.Lines)
     End Function
 
-    ''' <summary>Loads a program into the PLC through the toolbar's Load, confirming the warning.</summary>
-    Public Sub LoadTextFile(ByVal program As String)
+    ''' <summary>
+    ''' Loads a program into the PLC through the toolbar's Load, confirming the warning and, when
+    ''' one is named, the message that reports the load.
+    ''' </summary>
+    Public Sub LoadTextFile(ByVal program As String, Optional ByVal message As String = Nothing)
         Dim file As String = Path.Combine(TempFolder(), "program.txt")
         IO.File.WriteAllText(file, program)
         Answer("PRIBERO PLC Terminal", "OK")
         Answer("Open", "Open", file)
+        If message IsNot Nothing Then Answer(message, "OK")
         Terminal.tsbLoad.PerformClick()
         Pump(500)
     End Sub

@@ -54,12 +54,7 @@ Public Class Jobs
         Assert.That(Shown(Terminal.RichTextBox1), Does.Contain("list" & vbLf & "10 print 7 8" & vbLf & "20 print 9 9" & vbLf & "end"))
         ' With the PLC gone, the failed load is reported and the terminal's box comes back.
         Terminal.SerialPort1.Close()
-        Dim file As String = Path.Combine(TempFolder(), "program.txt")
-        IO.File.WriteAllText(file, "10 print 1 1")
-        Answer("PRIBERO PLC Terminal", "OK")
-        Answer("Open", "Open", file)
-        Answer("Load Failed", "OK")
-        Terminal.tsbLoad.PerformClick()
+        LoadTextFile("10 print 1 1", "Load Failed")
         Assert.That(Unanswered(), [Is].EqualTo(0))
         Assert.That(Terminal.RichTextBox1.Visible And Not Terminal.rtbHidden.Visible)
         Terminal.Close()
