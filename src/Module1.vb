@@ -1,7 +1,7 @@
 Imports System.IO
 Imports System.Threading
 Module Module1
-    Private trdOpenExcel As New Thread(AddressOf OpensExcel)
+    Private trdOpenExcel As New Thread(AddressOf OpenWorkbook)
 
     Sub run(ByVal runcon As Object)
         'Send "run\n" to the device
@@ -166,7 +166,7 @@ Module Module1
     End Sub
     Sub OpenExcel()
         'This sub opens an Excel Workbook
-        Dim OB As Boolean = True
+        Dim excelFound As Boolean = True
         Using MyReader As New Microsoft.VisualBasic.FileIO.TextFieldParser(frmTerminal.FILE_NAME)
             MyReader.TextFieldType = FileIO.FieldType.Delimited
             MyReader.Delimiters = New String() {","}
@@ -190,21 +190,21 @@ Module Module1
                 CreateObject("Excel.Application")
             xlsApp.Visible = True
             Dim xlsBk As Microsoft.Office.Interop.Excel.Workbook
-            xlsBk = OpensExcel(xlsApp)
+            xlsBk = OpenWorkbook(xlsApp)
 
             wait() 'Allow time for Excel to Open
             Dim xlsSheet As Microsoft.Office.Interop.Excel.Worksheet = xlsBk.Worksheets(1)
             Dim xlsRng As Microsoft.Office.Interop.Excel.Range = xlsSheet.Range("A1")
 
         Catch
-            OB = False
+            excelFound = False
         End Try
-        If OB Then
+        If excelFound Then
         Else
             MessageBox.Show("Excel not found.", "Excel Not Found", MessageBoxButtons.OK, MessageBoxIcon.Information)
         End If
     End Sub
-    Private Function OpensExcel(ByVal xlsApp As Object) As Object
+    Private Function OpenWorkbook(ByVal xlsApp As Object) As Object
         Try
             Dim xlsBk As Object = xlsApp.Workbooks
             ' Opening read-only keeps Excel from locking a file the recorder may still be writing,
@@ -269,7 +269,7 @@ Module Module1
     End Sub
 
     Public Sub excelTask()
-        Dim Ob As New Object
+        Dim LockObject As New Object
         Do 'The loop.. The first loop runs while recording is on.  The second loop runs to keep publishing data until the tail is caught up with the head
             Dim OK As Boolean
             Try
@@ -290,7 +290,7 @@ Module Module1
                         ' A failed write leaves the tail where it is, so the same entry is retried
                         ' on the next pass instead of being dropped.
                         If OK Then
-                            SyncLock Ob
+                            SyncLock LockObject
                                 ' The tail wraps from 4095 back to 0, the same span the Editor
                                 ' code assumes for DataHead.
                                 frmTerminal.RecordTail += 1
@@ -327,9 +327,9 @@ Module Module1
             frmTerminal.rtbHidden.Text = frmTerminal.RichTextBox1.Text 'Place existing code in hidden TB to overcome device bug
             WriteSerial("list")
             wait()
-            ' flgEditor is False at this point, so trunkate trims frmEditor's box rather than the
+            ' flgEditor is False at this point, so truncate trims frmEditor's box rather than the
             ' output window.
-            trunkate()
+            truncate()
             frmEditor.ShowDialog()
             frmTerminal.editedText = frmEditor.RichTextBox1.Text 'put editor's code in variable
             ' Disposed after ShowDialog returns: Mono's ShowDialog never returns for a dialog disposed
@@ -416,7 +416,7 @@ Module Module1
             Try
                 frmTerminal.SerialPort1.Write("list" & vbCrLf)
                 wait()
-                trunkate()
+                truncate()
                 Try
                     frmOutput.rtbPause.SaveFile(frmTerminal.SaveFileDialog2.FileName, RichTextBoxStreamType.PlainText)
                 Catch
@@ -429,7 +429,7 @@ Module Module1
             End Try
         End If
     End Sub
-    Sub trunkate()
+    Sub truncate()
         ' With the editor closed, rtbPause loses a leading "list" echo and its last two lines.
         ' Otherwise the editor box loses its first and last two lines. The first branch needs at
         ' least two lines or indexing fails.
@@ -471,7 +471,7 @@ Module Module1
 
         End If
     End Sub
-    Sub changeText() 'Trunkate two lines of text to place an input prompt 
+    Sub changeText() 'Truncate two lines of text to place an input prompt 
         Dim i As Integer
         Dim B() As String = frmTerminal.RichTextBox1.Lines
         i = frmTerminal.RichTextBox1.Lines.Length
@@ -500,7 +500,7 @@ Module Module1
         ' A Thread can be started only once, so a second call throws ThreadStateException.
         trdOpenExcel.Start()
     End Sub
-    Public Sub excelTrdAbourt()
+    Public Sub excelTrdAbort()
         trdOpenExcel.Abort()
     End Sub
 End Module

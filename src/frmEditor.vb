@@ -1,7 +1,7 @@
 Public Class frmEditor
     'Menu Button click to import open editor files and code back into the 159 (let the 159 compile the code)
     Dim flgEdit As Boolean = True '"Catch-flag", indicates if user hit the "X" rather than Pressing the Import Changes Button
-    Private Sub ToolStripButton1_Click(sender As System.Object, e As System.EventArgs) Handles tsbImportEdit.Click
+    Private Sub tsbImportEdit_Click(sender As System.Object, e As System.EventArgs) Handles tsbImportEdit.Click
         If MessageBox.Show("Loading code into PLC Device will overwrite the current code in the device's RAM. Unsaved code will be lost.", "Confirm Updates",
                         MessageBoxButtons.OKCancel) = DialogResult.OK Then
             ' Copy the text before Dispose, since the text box is disposed along with this form.
@@ -14,7 +14,7 @@ Public Class frmEditor
     End Sub
 
     'User clicks the "X" to exit the Editor without loading code
-    Private Sub ToolStripButton2_Click(sender As System.Object, e As System.EventArgs) Handles tsbExit.Click
+    Private Sub tsbExit_Click(sender As System.Object, e As System.EventArgs) Handles tsbExit.Click
         Me.Close()
     End Sub
 
@@ -42,7 +42,7 @@ Public Class frmEditor
     End Sub
 
     'Save the text in the editor window to a txt file.
-    Private Sub ToolStripButton3_Click(sender As System.Object, e As System.EventArgs) Handles tsbSaveEdit.Click
+    Private Sub tsbSaveEdit_Click(sender As System.Object, e As System.EventArgs) Handles tsbSaveEdit.Click
         If frmTerminal.SaveFileDialog2.ShowDialog = System.Windows.Forms.DialogResult.OK Then
             Try
                 ' PlainText writes only the characters, without RTF formatting.

@@ -1,29 +1,29 @@
 Public Class frmOutput
-    Dim form2flag As Boolean = False
+    Dim flgActivated As Boolean = False
     Dim mouseflag As Boolean
-    Private Sub Form2_Activated(sender As Object, e As EventArgs) Handles Me.Activated
+    Private Sub frmOutput_Activated(sender As Object, e As EventArgs) Handles Me.Activated
         ' The flag lets the extra Activate call run only once per window; Disposed clears it
         ' again.
-        If form2flag = True Then
+        If flgActivated = True Then
             Exit Sub
         Else
             Me.Activate()
-            form2flag = True
+            flgActivated = True
         End If
 
 
 
     End Sub
 
-    Private Sub Form2_Disposed(sender As Object, e As EventArgs) Handles Me.Disposed
-        form2flag = False
+    Private Sub frmOutput_Disposed(sender As Object, e As EventArgs) Handles Me.Disposed
+        flgActivated = False
         ' The menu item stays disabled while this window exists, so the terminal opens only
         ' one output window at a time.
         frmTerminal.tsmOpenOutputWindow.Enabled = True
     End Sub
 
 
-    Private Sub Form2_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmOutput_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
         ' Puts this window against the terminal's right edge, level with its top.
         Me.Left = frmTerminal.Left + (frmTerminal.Width)
         Me.Top = frmTerminal.Top
@@ -31,11 +31,11 @@ Public Class frmOutput
         frmTerminal.tsmOpenOutputWindow.Enabled = False
     End Sub
 
-    Private Sub tsbplay_Click(sender As System.Object, e As System.EventArgs) Handles tsbOpenExcel.Click
+    Private Sub tsbOpenExcel_Click(sender As System.Object, e As System.EventArgs) Handles tsbOpenExcel.Click
         ' The flag is cleared before excelTrdstart, so that call runs once per setting of the
         ' flag; OpenExcel runs on every click.
-        If frmTerminal.flgOpenExcle = True Then
-            frmTerminal.flgOpenExcle = False
+        If frmTerminal.flgOpenExcel = True Then
+            frmTerminal.flgOpenExcel = False
             excelTrdstart()
 
         End If
@@ -44,7 +44,7 @@ Public Class frmOutput
     End Sub
 
 
-    Private Sub RichTextBox1_MouseWheel(sender As Object, e As MouseEventArgs) Handles rtbPlay.MouseWheel, rtbPause.MouseWheel
+    Private Sub rtbPlay_MouseWheel(sender As Object, e As MouseEventArgs) Handles rtbPlay.MouseWheel, rtbPause.MouseWheel
 
         ' Pauses only while the live box has focus, so wheeling the paused copy doesn't call
         ' pause again.
@@ -64,7 +64,7 @@ Public Class frmOutput
         rtbPause.Text = ""
     End Sub
 
-    Private Sub RichTextBox1_MouseClick(sender As System.Object, e As System.EventArgs) Handles tsbPause.Click
+    Private Sub tsbPause_Click(sender As System.Object, e As System.EventArgs) Handles tsbPause.Click
         pause()
     End Sub
 

@@ -14,7 +14,7 @@ Public Class frmTerminal
     Public Shared DataPartial As String = ""                'Data removed from circular buffer when overflow occurs
     Public Shared DataHead As Integer = 0                   'Pointer to the Circular buffer head where newest data is stored
     Public Shared excelflag As Boolean = True               'Flag signal to start procedure that starts sending data to Excel spreadsheet
-    Public Shared flgOpenExcle As Boolean = True
+    Public Shared flgOpenExcel As Boolean = True
     Public Shared msgflg As Boolean = True
     Public Shared RecordHead As Integer = 0                 'Head pointer to record buffer circular
     Public Shared RecordTail As Integer = 0                 'Tail pointer to record buffer circular
@@ -34,7 +34,7 @@ Public Class frmTerminal
     Public Shared traceflag As Boolean = True               'Flag to indicate whether serial port is transferring text to terminal
     Public Shared flgdeact As Boolean = False               'Smash deactivation
     Public Shared flgClosing As Boolean = True              'Flag indicating program is closing
-    Public Shared flgEditor As Boolean = True               'Flag indicating editor is open
+    Public Shared flgEditor As Boolean = True               'Flag indicating editor is closed
 
     Public FILE_NAME As String
     Public Shared flStream As FileStream
@@ -43,7 +43,7 @@ Public Class frmTerminal
     Private strHelpPath As String = System.IO.Path.Combine(Application.StartupPath, "DI159-plc.chm")                'Help string
 
     Public Shared RightToLeftFLG As Boolean
-    Private mresult2 As Short
+    Private portResult As Short
     Public CommPort As String
     Public Shared path As String
     Public Shared LineInput As String
@@ -56,9 +56,9 @@ Public Class frmTerminal
     Private newRTB() As String = My.Forms.frmOutput.rtbPlay.Lines
     Private flgOverFlow As Boolean = True
     Private bigString As String
-    Public Shared itest As Double
+    Public Shared overFlowLines As Double
 
-    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmTerminal_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
 
         Dim myDeviceProperties As DeviceProperties
@@ -74,13 +74,13 @@ Public Class frmTerminal
         Me.Visible = True
 
         ' comNotOpened is cleared at the top of each pass and set again only by Retry. Cancel
-        ' therefore leaves the loop with mresult2 = 0, and the form closes. Each Retry looks the
+        ' therefore leaves the loop with portResult = 0, and the form closes. Each Retry looks the
         ' device up again.
         While comNotOpened       'Wait for COM port to open
 
             comNotOpened = False
             ' 4 marks success; every failure path sets 0.
-            mresult2 = 4    '   4 triggers code to continue
+            portResult = 4    '   4 triggers code to continue
 
             'Find the system com port by looking for the PRIBERO device on the USB bus
             If GetUSBDevice(1667UI, 5520UI, myDeviceProperties, True) Then
@@ -101,7 +101,7 @@ Public Class frmTerminal
                 Catch ex As Exception
                     Me.SerialPort1.Close()
                     result2 = MessageBox.Show("COM port unavalible. Please unplug USB cable from PRIBERO PLC, and then plug USB cable back into PLC to reset COM port.", "COM port unresponsive", MessageBoxButtons.RetryCancel, MessageBoxIcon.Exclamation, MessageBoxDefaultButton.Button1)
-                    mresult2 = 0
+                    portResult = 0
                     If (result2 = System.Windows.Forms.DialogResult.Retry) Then
                         comNotOpened = True
                     End If
@@ -109,14 +109,14 @@ Public Class frmTerminal
             Else
                 'report if device not found
                 result = MessageBox.Show("Please ensure that a PRIBERO PLC device is connected.", "No PLC Device Found", MessageBoxButtons.RetryCancel, MessageBoxIcon.Exclamation, MessageBoxDefaultButton.Button1)
-                mresult2 = 0
+                portResult = 0
                 If result = System.Windows.Forms.DialogResult.Retry Then
                     comNotOpened = True
                 End If
             End If
         End While
 
-        If mresult2 = 4 Then
+        If portResult = 4 Then
             Thread.Sleep(100)
             ' Timer1 ticks on this UI thread, so nothing is displayed until Load returns. The
             ' sleeps only give DataReceived time to fill DataString before the prompt check.
@@ -132,7 +132,7 @@ Public Class frmTerminal
 
             ' DataHead starts at 0, so slots 0 to 20 hold the first 21 rows received since
             ' start-up. A row equal to "> " means the device answered with its prompt. Without
-            ' one, ScanFlg is set True and Form1_Shown calls run(1).
+            ' one, ScanFlg is set True and frmTerminal_Shown calls run(1).
             For i As Integer = 0 To 20
                 If DataString(i) = "> " Then
                     flgDataString = True
@@ -278,7 +278,7 @@ Public Class frmTerminal
         ' This check runs after the one above, so the first clear of rtbOverFlow and the first
         ' trim of rtbPlay never happen in the same tick.
         If My.Forms.frmOutput.rtbOverFlow.Lines.Length > 500 And flgOverFlow = True Then
-            itest = My.Forms.frmOutput.rtbOverFlow.Lines.Length
+            overFlowLines = My.Forms.frmOutput.rtbOverFlow.Lines.Length
             My.Forms.frmOutput.rtbOverFlow.Clear()
             flgOverFlow = False
         End If
@@ -435,7 +435,7 @@ Public Class frmTerminal
         End If
     End Sub
 
-    Private Sub Form1_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub frmTerminal_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
 
         Dim result As Integer = 1
 
@@ -451,7 +451,7 @@ Public Class frmTerminal
             ' boxes.
             Timer1.Enabled = False
             flgClosing = True
-            excelTrdAbourt()
+            excelTrdAbort()
             trdExcel.Abort()
 
             Thread.Sleep(500)
@@ -469,7 +469,7 @@ Public Class frmTerminal
 
     End Sub
 
-    Public Sub StopToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmStop.Click
+    Public Sub tsmStop_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmStop.Click
         If ScanFlg = True Then
             cntrC()
         End If
@@ -477,7 +477,7 @@ Public Class frmTerminal
 
     Public Sub cntrC()
 
-        Dim EACHROW As String
+        Dim RecordingLine As String
 
         Dim result As Integer = 1
 
@@ -524,14 +524,14 @@ Public Class frmTerminal
             ' here and not reopened by this method.
             If StartExcelFlg = False Then
 
-                EACHROW = vbCrLf + Now.ToString + vbCrLf
+                RecordingLine = vbCrLf + Now.ToString + vbCrLf
                 StartExcelFlg = True
-                EACHROW = vbCrLf + Now.ToString + vbCrLf
+                RecordingLine = vbCrLf + Now.ToString + vbCrLf
                 Thread.Sleep(100)
                 flStream.Flush()
                 Thread.Sleep(500)
                 ' GetBytes adds no byte order mark, so only the timestamp bytes go to the file.
-                Dim rowBytes() As Byte = encText.GetBytes(EACHROW)
+                Dim rowBytes() As Byte = encText.GetBytes(RecordingLine)
                 flStream.Write(rowBytes, 0, rowBytes.Length)
                 flStream.Close()
 
@@ -608,8 +608,8 @@ Public Class frmTerminal
 
     End Sub
 
-    Private Sub Form1_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
-        ' ScanFlg is True here only when Form1_Load found no "> " prompt.
+    Private Sub frmTerminal_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
+        ' ScanFlg is True here only when frmTerminal_Load found no "> " prompt.
         If ScanFlg = True Then
             run(1)
         End If
@@ -800,7 +800,7 @@ Public Class frmTerminal
         SendKeys.Send("{ENTER}")
     End Sub
 
-    Private Sub OpenOutputWindowToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmOpenOutputWindow.Click
+    Private Sub tsmOpenOutputWindow_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmOpenOutputWindow.Click
         My.Forms.frmOutput.Show()
 
     End Sub
