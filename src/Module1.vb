@@ -5,14 +5,12 @@ Module Module1
 
     Sub run(ByVal runcon As Object)
         'Send "run\n" to the device
-        Dim qdone As New Object
         frmOutput.BringToFront()
         Try
             'Output form controls enabled for running
             frmTerminal.tsmSampleCode.Enabled = False
             ' Ctrl+C becomes the Stop shortcut while a program runs.
-            frmTerminal.tsmStop.ShortcutKeys = CType((CType(((Keys.Control Or Keys.Control) _
-            Or Keys.C), Keys) Or Keys.None), Keys)
+            frmTerminal.tsmStop.ShortcutKeys = Keys.Control Or Keys.C
             frmTerminal.tsbStop.Enabled = True
             frmOutput.tsmStop.Enabled = True
             frmOutput.tsmRun.Enabled = False
@@ -64,8 +62,6 @@ Module Module1
 
     Sub LoadTxt()
         'Load text files from the storage media into the PLC
-        Dim text As String
-        text = frmTerminal.RichTextBox1.Text
         frmTerminal.OpenFileDialog1.Filter = ("Text Files|*.txt")
         'Give the user a chance to abort the load after warning
         If MessageBox.Show("Loading code into PLC Device will overwrite the current code in the device's RAM. Unsaved code will be lost.", "PRIBERO PLC Terminal", MessageBoxButtons.OKCancel) = Windows.Forms.DialogResult.OK Then
@@ -251,8 +247,7 @@ Module Module1
                 End Try
             End If
         Else
-            Dim value As Int16 = MessageBox.Show("Stop recording data?", "Stop Recoarding", MessageBoxButtons.YesNo, MessageBoxIcon.Warning, MessageBoxDefaultButton.Button2)
-            If value = vbYes Then
+            If MessageBox.Show("Stop recording data?", "Stop Recoarding", MessageBoxButtons.YesNo, MessageBoxIcon.Warning, MessageBoxDefaultButton.Button2) = System.Windows.Forms.DialogResult.Yes Then
                 ' Setting the flag first stops the writer loop from using flStream. The sleeps
                 ' that follow give a write already under way time to finish before the stream is
                 ' closed.
@@ -294,7 +289,7 @@ Module Module1
                                 ' The tail wraps from 4095 back to 0, the same span the Editor
                                 ' code assumes for DataHead.
                                 frmTerminal.RecordTail += 1
-                                If frmTerminal.RecordTail = 4096 Then
+                                If frmTerminal.RecordTail = frmTerminal.BUFFERSIZE Then
                                     frmTerminal.RecordTail = 0
                                 End If
                             End SyncLock
@@ -342,7 +337,7 @@ Module Module1
             ' Head positions taken before and after sending the code bound the replies scanned for
             ' errors below. If the head wrapped, 4096 is added so the end stays above the start:
             ' 4090 and 5 become 4090 to 4101, and Mod 4096 brings each slot back into the ring.
-            ptr1 = CType(frmTerminal.DataHead, Short)
+            ptr1 = frmTerminal.DataHead
             frmTerminal.flgEditor = True    'Turn on the Editor(TRUE) State
             frmTerminal.AcceptButton = frmTerminal.Button1
             'A hack to overcome the device echo bug
@@ -357,9 +352,9 @@ Module Module1
             frmTerminal.SerialPort1.Write(vbCr & frmTerminal.editedText & vbCr)
             wait()
             wait()
-            ptr2 = CType(frmTerminal.DataHead, Short)
+            ptr2 = frmTerminal.DataHead
             If ptr2 < ptr1 Then
-                ptr2 += 4096
+                ptr2 += frmTerminal.BUFFERSIZE
             End If
             'Sub to write data changes in the terminal window
             frmTerminal.RichTextBox1.Text = frmTerminal.rtbHidden.Text
@@ -382,21 +377,21 @@ Module Module1
             frmTerminal.tsmSaveToPac.Enabled = True
             'make any error lines RED
             For i = ptr1 To ptr2 - 1
-                If frmTerminal.DataString(i Mod 4096).StartsWith("error") Then
+                If frmTerminal.DataString(i Mod frmTerminal.BUFFERSIZE).StartsWith("error") Then
                     wait()
                     ' An error is shown with the command that caused it. That is the line just
                     ' before when it starts with ">", otherwise the two lines before.
-                    If frmTerminal.DataString((i + 4095) Mod 4096).StartsWith(">") Then
+                    If frmTerminal.DataString((i + frmTerminal.BUFFERSIZE - 1) Mod frmTerminal.BUFFERSIZE).StartsWith(">") Then
                         frmTerminal.RichTextBox1.SelectionColor = Color.Red
                         frmTerminal.RichTextBox1.Focus()
-                        frmTerminal.RichTextBox1.AppendText(frmTerminal.DataString((i + 4095) Mod 4096) & frmTerminal.DataString(i Mod 4096))
+                        frmTerminal.RichTextBox1.AppendText(frmTerminal.DataString((i + frmTerminal.BUFFERSIZE - 1) Mod frmTerminal.BUFFERSIZE) & frmTerminal.DataString(i Mod frmTerminal.BUFFERSIZE))
                         frmTerminal.RichTextBox1.SelectionColor = SystemColors.WindowText
                         frmTerminal.RichTextBox1.AppendText(vbLf & "> ")
                     Else
                         frmTerminal.RichTextBox1.SelectionColor = Color.Red
                         frmTerminal.RichTextBox1.Focus()
-                        frmTerminal.RichTextBox1.AppendText(frmTerminal.DataString((i + 4094) Mod 4096) & _
-                        frmTerminal.DataString((i + 4095) Mod 4096) & frmTerminal.DataString(i Mod 4096))
+                        frmTerminal.RichTextBox1.AppendText(frmTerminal.DataString((i + frmTerminal.BUFFERSIZE - 2) Mod frmTerminal.BUFFERSIZE) & _
+                        frmTerminal.DataString((i + frmTerminal.BUFFERSIZE - 1) Mod frmTerminal.BUFFERSIZE) & frmTerminal.DataString(i Mod frmTerminal.BUFFERSIZE))
                         frmTerminal.RichTextBox1.SelectionColor = SystemColors.WindowText
                         frmTerminal.RichTextBox1.AppendText(vbLf & "> ")
 
@@ -407,10 +402,7 @@ Module Module1
     End Sub
     Sub saveToText()
         'Save the contents of the Output (rtbPause) text box to a file on the host computer or fileserver
-        Dim choice As Object
-        choice = frmTerminal.SaveFileDialog2.ShowDialog
-        ' 1 is DialogResult.OK.
-        If choice = 1 Then
+        If frmTerminal.SaveFileDialog2.ShowDialog = System.Windows.Forms.DialogResult.OK Then
             ' Clearing first leaves only the fresh listing in rtbPause for the saved file.
             frmOutput.rtbPause.Text = "" 'Clear the text box before saving data
             Try

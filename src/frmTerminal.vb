@@ -299,7 +299,6 @@ Public Class frmTerminal
 
         Dim textLength As Integer
         Dim row As Integer
-        Dim firstRow As Boolean
         Dim currentRow As Integer
 
         Dim BoundLower As Integer
@@ -315,7 +314,6 @@ Public Class frmTerminal
             currentRow = RichTextBox1.GetLineFromCharIndex(RichTextBox1.GetFirstCharIndexOfCurrentLine)
 
 
-            firstRow = True
 
             ' A line starting with ">" is a command typed at the prompt. Mid from position 2 drops
             ' only the ">", so "> list" becomes " list" with its leading space.
@@ -329,11 +327,6 @@ Public Class frmTerminal
                     ' too, the box is reset to vbCr and read again.
                     LineInput = Mid(RichTextBox1.Lines(row + 1), 2)
                 Catch
-                    Try
-
-                    Catch
-                    End Try
-
                     Try
                         LineInput = Mid(RichTextBox1.Lines(row), 2)
                     Catch
@@ -381,11 +374,6 @@ Public Class frmTerminal
                 Try
                     LineInput = Mid(RichTextBox1.Lines(row + 1), 1)
                 Catch
-                    Try
-
-                    Catch
-                    End Try
-
                     Try
                         LineInput = Mid(RichTextBox1.Lines(row), 1)
                     Catch
@@ -437,15 +425,14 @@ Public Class frmTerminal
 
     Private Sub frmTerminal_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
 
-        Dim result As Integer = 1
+        Dim result As DialogResult = System.Windows.Forms.DialogResult.OK
 
         If ScanFlg = True Then
             result = MessageBox.Show("Are you sure you want to stop the program", "Stop Program", MessageBoxButtons.OKCancel, MessageBoxIcon.Exclamation)
         End If
 
-        ' 1 is DialogResult.OK. The default lets the form close without asking when nothing is
-        ' scanning.
-        If result = 1 Then
+        ' The default lets the form close without asking when nothing is scanning.
+        If result = System.Windows.Forms.DialogResult.OK Then
             My.Forms.frmOutput.Close()
             ' Stopped right after frmOutput is closed, so no further tick appends to that form's
             ' boxes.
@@ -479,7 +466,7 @@ Public Class frmTerminal
 
         Dim RecordingLine As String
 
-        Dim result As Integer = 1
+        Dim result As DialogResult = System.Windows.Forms.DialogResult.OK
 
         ' StartExcelFlg False means a recording file is open, which selects the wording that
         ' mentions data recording.
@@ -491,9 +478,9 @@ Public Class frmTerminal
             result = MessageBox.Show("Are you sure you want to stop the program? ", "Stop Program", MessageBoxButtons.OKCancel, MessageBoxIcon.Exclamation)
         End If
 
-        ' result stays 1 (DialogResult.OK) when nothing is scanning, so the body also runs when
-        ' ScanFlg is False. msgflg False forces it to run even after Cancel.
-        If result = 1 Or msgflg = False Then
+        ' result stays OK when nothing is scanning, so the body also runs when ScanFlg is
+        ' False. msgflg False forces it to run even after Cancel.
+        If result = System.Windows.Forms.DialogResult.OK Or msgflg = False Then
 
             If My.Forms.frmOutput.rtbPlay.Visible = False Then
                 pause()
@@ -524,7 +511,6 @@ Public Class frmTerminal
             ' here and not reopened by this method.
             If StartExcelFlg = False Then
 
-                RecordingLine = vbCrLf + Now.ToString + vbCrLf
                 StartExcelFlg = True
                 RecordingLine = vbCrLf + Now.ToString + vbCrLf
                 Thread.Sleep(100)
